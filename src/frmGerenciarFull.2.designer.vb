@@ -1,0 +1,65 @@
+Partial Class frmGerenciarFull
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlA As System.Windows.Forms.Panel
+    Friend WithEvents pnlDetalhes As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnRelatorio As System.Windows.Forms.Button
+    Friend WithEvents cmbTipo As System.Windows.Forms.ComboBox
+    Friend WithEvents rbTodas As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmbPessoa As System.Windows.Forms.ComboBox
+    Friend WithEvents dgvUmDizimista As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlCadastro As System.Windows.Forms.Panel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtNascimento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtDia As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtValor As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtComentario As System.Windows.Forms.TextBox
+    Friend WithEvents txtEndPessoa As System.Windows.Forms.TextBox
+    Friend WithEvents txtTelefone As System.Windows.Forms.TextBox
+    Friend WithEvents txtNomePessoa As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents pnlTipo As System.Windows.Forms.Panel
+    Friend WithEvents lblPeriodo As System.Windows.Forms.Label
+    Friend WithEvents lblSumEntrada As System.Windows.Forms.Label
+    Friend WithEvents lblCadastrados As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblDiferenca As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblSumSaida As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblTipo As System.Windows.Forms.Label
+    Friend WithEvents btnAlterar As System.Windows.Forms.Button
+    Friend WithEvents pnlTotaisPessoa As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents pnlDgv As System.Windows.Forms.Panel
+    Friend WithEvents lblSumSaidaDiz As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents lblSumEntradaDiz As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents rdCnpj As System.Windows.Forms.RadioButton
+    Friend WithEvents rdCPF As System.Windows.Forms.RadioButton
+    Friend WithEvents txtCpfCnpj As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents rbSaida As System.Windows.Forms.RadioButton
+    Friend WithEvents rbEntrada As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlEditarE As System.Windows.Forms.Panel
+    Friend WithEvents btnReciboE As System.Windows.Forms.Button
+    Friend WithEvents lblNovaEntrada As System.Windows.Forms.Label
+    Friend WithEvents txtQuantidadeE As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtHistoricoEC As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+
+End Class
