@@ -76,15 +76,15 @@ Module ModuloIgreja
 
 
     Public sConnString As String
-    Public myConexao As New OleDbConnection
-    Public objAdaptador As New OleDbDataAdapter
+    Public myConexao As OleDbConnection
+    Public objAdaptador As OleDbDataAdapter
     Public strConexaoServer_Original As String = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=true;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=0;Database="
     Public strConexaoA As String
     Public strConexaoF As String
-    Public myConexaoA As New OleDbConnection
+    Public myConexaoA As OleDbConnection
     Public myConexaoF As New FbConnection
 
-    Public objAdaptadorA As New OleDbDataAdapter
+    Public objAdaptadorA As OleDbDataAdapter
     Public objAdaptadorF As New FbDataAdapter
 
     Public dSetInventario As New DataSet

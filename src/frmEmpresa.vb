@@ -1,0 +1,4 @@
+Public Class frmEmpresa
+    Inherits System.Windows.Forms.Form
+
+End Class

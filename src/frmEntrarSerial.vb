@@ -1,0 +1,4 @@
+Public Class frmEntrarSerial
+    Inherits System.Windows.Forms.Form
+    Friend WithEvents lblValidado As New Label
+End Class

@@ -1,0 +1,4 @@
+Public Class frmFornecedor
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmInventario
+    Inherits System.Windows.Forms.Form
+
+End Class

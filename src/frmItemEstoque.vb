@@ -1,0 +1,4 @@
+Public Class frmItemEstoque
+    Inherits System.Windows.Forms.Form
+
+End Class

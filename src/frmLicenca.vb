@@ -1,0 +1,4 @@
+Public Class frmLicenca
+    Inherits System.Windows.Forms.Form
+
+End Class

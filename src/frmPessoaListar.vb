@@ -1,0 +1,4 @@
+Public Class frmPessoaListar
+    Inherits System.Windows.Forms.Form
+
+End Class

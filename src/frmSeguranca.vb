@@ -1,0 +1,4 @@
+Public Class frmSeguranca
+    Inherits System.Windows.Forms.Form
+
+End Class

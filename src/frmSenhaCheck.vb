@@ -1,0 +1,4 @@
+Public Class frmSenhaCheck
+    Inherits System.Windows.Forms.Form
+
+End Class

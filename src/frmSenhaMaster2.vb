@@ -1,0 +1,4 @@
+Public Class frmSenhaMaster2
+    Inherits System.Windows.Forms.Form
+
+End Class

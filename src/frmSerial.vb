@@ -1,0 +1,4 @@
+Public Class frmSerial
+    Inherits System.Windows.Forms.Form
+
+End Class

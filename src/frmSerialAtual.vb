@@ -1,0 +1,4 @@
+Public Class frmSerialAtual
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmSerial_Client
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmShare2
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmShare2_Client
+    Inherits System.Windows.Forms.Form
+
+End Class

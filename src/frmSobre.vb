@@ -1,0 +1,4 @@
+Public Class frmSobre
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmUnidade
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,94 @@
+Imports System.IO
+Imports System.Reflection
+Imports FirebirdSql.Data.FirebirdClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Test helpers: a fresh database per test and answers to the modal windows the program opens.</summary>
+''' <summary>Base of the test classes: a fresh scratch database before each test.</summary>
+Public MustInherit Class Teste
+    Implements IDisposable
+    Protected Sub New()
+        BancoNovo()
+    End Sub
+    Public Sub Dispose() Implements IDisposable.Dispose
+        AcaoForm = Nothing
+    End Sub
+End Class
+
+Public Module Ajuda
+    Public ReadOnly Mensagens As New List(Of String)
+    Public ReadOnly Respostas As New Queue(Of DialogResult)
+    ''' <summary>Called for each modal form that is not a message box; the test fills and closes it.</summary>
+    Public AcaoForm As Action(Of Form)
+    Private WithEvents tmr As Timer
+
+    Private numero As Integer
+
+    ''' <summary>Points the program at a new copy of the database the build made (without pooling,
+    ''' so no engine attachment outlives its test) and clears the module's state.</summary>
+    Public Sub BancoNovo()
+        numero += 1
+        Dim banco As String = Path.Combine(Application.StartupPath, "teste" & numero & ".fdb")
+        File.Copy(Path.Combine(Application.StartupPath, "modelo", "eigreja.fdb"), banco, True)
+        DatabaseFirebird_Embedded()
+        strConexaoF = strConexaoF.Replace("Pooling=true", "Pooling=false").Replace("/eigreja.fdb", "/" & Path.GetFileName(banco))
+        myConexaoF.ConnectionString = strConexaoF
+        Mensagens.Clear()
+        Respostas.Clear()
+        AcaoForm = Nothing
+        Dim ano As String = Now.Year.ToString
+        strLivroVersao = "SALDO" & ano : strSaldoVersao = "SALDO" & ano
+        strEntradaSaidaVersao = "EntradaSaida" & ano : strSaldoAnteriorVersao = "SaldoAnterior" & ano
+        arrLivroVersao = GetTablesLivro()
+        serialValido = False
+        WriteNewigrDll("123456", "1")
+        strCliquesPermitidos = "1"
+        If tmr Is Nothing Then
+            tmr = New Timer With {.Interval = 50}
+            tmr.Start()
+        End If
+    End Sub
+
+    Public Function Executar(ByVal sql As String) As Object
+        Using c As New FbConnection(strConexaoF)
+            c.Open()
+            Using cmd As New FbCommand(sql, c)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Public Function Tabela(ByVal sql As String) As DataTable
+        Dim t As New DataTable
+        Using c As New FbConnection(strConexaoF)
+            Using a As New FbDataAdapter(sql, c)
+                a.Fill(t)
+            End Using
+        End Using
+        Return t
+    End Function
+
+    Private Sub tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim campos = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                Mensagens.Add(Convert.ToString(campos.First(Function(c) c.Name = "msgbox_text").GetValue(f)))
+                Dim botoes As MessageBoxButtons = campos.First(Function(c) c.FieldType Is GetType(MessageBoxButtons)).GetValue(f)
+                If Respostas.Count > 0 Then
+                    f.DialogResult = Respostas.Dequeue()
+                ElseIf botoes = MessageBoxButtons.YesNo OrElse botoes = MessageBoxButtons.YesNoCancel Then
+                    f.DialogResult = DialogResult.Yes
+                Else
+                    f.DialogResult = DialogResult.OK
+                End If
+            ElseIf AcaoForm IsNot Nothing Then
+                AcaoForm(f)
+            Else
+                f.Close()
+            End If
+            Return
+        Next
+    End Sub
+End Module
