@@ -1,7 +1,7 @@
 #!/bin/bash
 # Runs the tests (after a build) under Xvfb and prints "N passed, N failed".
 cd "$(dirname "$0")/eIgreja.Tests/bin/Debug/net48" || { echo "0 passed, 1 failed"; exit 1; }
-export MONO_IOMAP=all HOME="${TMPDIR:-/tmp}/eigreja-home"
+export LANG=pt_BR.UTF-8 MONO_IOMAP=all HOME="${TMPDIR:-/tmp}/eigreja-home"
 mkdir -p "$HOME/.config"
 rm -f teste*.fdb
 rm -f resultado.txt

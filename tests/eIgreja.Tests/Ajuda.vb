@@ -50,6 +50,16 @@ Public Module Ajuda
         End If
     End Sub
 
+    ''' <summary>Registers a histórico de entrada, one de saída and a person; returns their ids.</summary>
+    Public Function Cadastros() As Integer()
+        Executar("INSERT INTO Historico (CodHistorico, NomeHistorico, ESHistorico) VALUES ('1.1', 'Dizimo', 'T')")
+        Executar("INSERT INTO Historico (CodHistorico, NomeHistorico, ESHistorico) VALUES ('2.1', 'Energia', 'F')")
+        Executar("INSERT INTO Pessoa (IdTipo, NomePessoa, CpfCnpj) VALUES (1, 'Maria', '')")
+        Return {Convert.ToInt32(Executar("SELECT IdHistorico FROM Historico WHERE ESHistorico='T'")),
+                Convert.ToInt32(Executar("SELECT IdHistorico FROM Historico WHERE ESHistorico='F'")),
+                Convert.ToInt32(Executar("SELECT MAX(IdPessoa) FROM Pessoa"))}
+    End Function
+
     Public Function Executar(ByVal sql As String) As Object
         Using c As New FbConnection(strConexaoF)
             c.Open()
