@@ -4,6 +4,8 @@
 mkdir -p "$1" && out=$(cd "$1" && pwd)
 lib=$(ls /usr/lib/*/libfbclient.so.2 2>/dev/null | head -n 1)
 [ -n "$lib" ] && ln -sf "$lib" "$out/libfbembed.so"
+# The backup copies "eIgreja.fdb": the same file on Windows, a link to it here.
+ln -sf eigreja.fdb "$out/eIgreja.fdb"
 [ -f "$out/eigreja.fdb" ] && exit 0
 ano=$(date +%Y)
 { echo "SET SQL DIALECT 3; CREATE DATABASE '$out/eigreja.fdb' USER 'SYSDBA' PASSWORD 'masterkey';"

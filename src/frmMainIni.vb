@@ -326,10 +326,9 @@ Public Class frmMainIni
         strCaminhoSaidaBD = strCaminhoSaidaBD + "\" + strNomeDoBackup
 
         Try
-            ' OnlyErrorDialogs lets Windows show its own error dialog. DoNothing means a cancel in
-            ' that dialog does not raise an exception.
+            ' The UIOption overload fails under Mono for any source file; errors go to the Catch.
             My.Computer.FileSystem.CopyFile(strCaminhoEntradaBD, strCaminhoSaidaBD, _
-                        FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+                        False)
         Catch ex As Exception
             MsgBox("Erro ao copiar banco de dados. O sistema retornou:" & vbCrLf & ex.Message)
             Exit Sub

@@ -7,7 +7,7 @@ rm -f teste*.fdb
 rm -f resultado.txt
 # The embedded Firebird engine can hang the process at exit after the summary is printed,
 # so the runner is stopped once its summary line is there.
-xvfb-run -a -s "-screen 0 1280x800x24" mono xunit.console.exe eIgreja.Tests.dll -noshadow -appdomains denied "$@" > resultado.txt 2>&1 &
+xvfb-run -a -s "-screen 0 1280x800x24" mono xunit.console.exe eIgreja.Tests.dll -noshadow -appdomains denied -verbose "$@" > resultado.txt 2>&1 &
 runner=$!
 tail -n +1 -f resultado.txt --pid=$runner &
 for _ in $(seq 1200); do

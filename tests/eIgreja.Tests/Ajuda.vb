@@ -22,12 +22,17 @@ Public Module Ajuda
     ''' <summary>Called for each modal form that is not a message box; the test fills and closes it.</summary>
     Public AcaoForm As Action(Of Form)
     Private WithEvents tmr As Timer
+    Private emAcao As Boolean
 
     Private numero As Integer
 
     ''' <summary>Points the program at a new copy of the database the build made (without pooling,
     ''' so no engine attachment outlives its test) and clears the module's state.</summary>
     Public Sub BancoNovo()
+        If tmr Is Nothing Then
+            tmr = New Timer With {.Interval = 50}
+            tmr.Start()
+        End If
         numero += 1
         Dim banco As String = Path.Combine(Application.StartupPath, "teste" & numero & ".fdb")
         File.Copy(Path.Combine(Application.StartupPath, "modelo", "eigreja.fdb"), banco, True)
@@ -44,10 +49,6 @@ Public Module Ajuda
         serialValido = False
         WriteNewigrDll("123456", "1")
         strCliquesPermitidos = "1"
-        If tmr Is Nothing Then
-            tmr = New Timer With {.Interval = 50}
-            tmr.Start()
-        End If
     End Sub
 
     ''' <summary>Registers a histórico de entrada, one de saída and a person; returns their ids.</summary>
@@ -93,8 +94,18 @@ Public Module Ajuda
                 Else
                     f.DialogResult = DialogResult.OK
                 End If
+            ElseIf emAcao Then
+                Continue For
             ElseIf AcaoForm IsNot Nothing Then
-                AcaoForm(f)
+                ' Run after this tick returns, so message boxes the action opens are answered too.
+                emAcao = True
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 AcaoForm(f)
+                                             Finally
+                                                 emAcao = False
+                                             End Try
+                                         End Sub))
             Else
                 f.Close()
             End If
