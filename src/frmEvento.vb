@@ -621,7 +621,7 @@ Public Class frmEvento
         txtNomeEvento.Focus()
     End Sub
 
-    Private Sub txtNomeEvento_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtNomeEvento.KeyPress, txtLocalEvento.KeyPress, txtResponsavelEvento.KeyPress, txtObsEvento.KeyPress
+    Private Sub txtNomeEvento_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtNomeEvento.KeyPress, txtLocalEvento.KeyPress, txtResponsavelEvento.KeyPress, txtObsEvento.KeyPress, txtDiaEvento.KeyPress
 
         ' Only keys that produce a character reach this handler. The Delete key and pasting with
         ' the mouse change the text without enabling Salvar.

@@ -93,8 +93,8 @@ Partial Public Class frmGerenciarFull
         cmd.Parameters.Add("@EndPessoa", FbDbType.VarChar, 50).Value = Trim(txtEndPessoa.Text)
         cmd.Parameters.Add("@TelPessoa", FbDbType.VarChar, 30).Value = Trim(txtTelefone.Text)
         ' A CNPJ with literals is 18 characters, for example 00,000,000/0000-00, which matches
-        ' this size. A CPF with literals is 14.
-        cmd.Parameters.Add("@CpfCnpj", FbDbType.VarChar, 18).Value = Trim(txtCpfCnpj.Text)
+        ' this size. A CPF with literals is 14. An empty box is stored empty, not as its prompts.
+        cmd.Parameters.Add("@CpfCnpj", FbDbType.VarChar, 18).Value = IIf(txtCpfCnpj.MaskedTextProvider.AssignedEditPositionCount = 0, "", Trim(txtCpfCnpj.Text))
         cmd.Parameters.Add("@ComentarioPessoa", FbDbType.VarChar, 50).Value = Trim(txtComentario.Text)
         cmd.Parameters.Add("@DiaPagamento", FbDbType.VarChar, 2).Value = Trim(txtDia.Text)
         ' Text that fails decimal conversion, including an empty box, is stored as NULL instead of
@@ -102,14 +102,15 @@ Partial Public Class frmGerenciarFull
         Try
             cmd.Parameters.Add("@Valor", FbDbType.Numeric).Value = Convert.ToDecimal(txtValor.Text)
         Catch ex As Exception
-            cmd.Parameters.Add("@Valor", FbDbType.Numeric).Value = DBNull.Value
+            ' Add has already run when the conversion throws, so the parameter is set, not added again.
+            cmd.Parameters("@Valor").Value = DBNull.Value
         End Try
         Try
             ' A date that cannot be parsed, such as a mask still holding prompt characters, is
             ' stored as NULL.
             cmd.Parameters.Add("@Nascimento", FbDbType.Date).Value = Convert.ToDateTime(txtNascimento.Text)
         Catch ex As Exception
-            cmd.Parameters.Add("@Nascimento", FbDbType.Date).Value = DBNull.Value
+            cmd.Parameters("@Nascimento").Value = DBNull.Value
         End Try
         cmd.Parameters.Add("@IdPessoa", FbDbType.Numeric).Value = IdPessoaX
 
@@ -331,6 +332,7 @@ Partial Public Class frmGerenciarFull
     End Sub
 
     Private Sub LimparPanelEntrada()
+        idES_rowSel_dgvUmDiz = -1
         If cmbHistoricoE.Items.Count > 0 Then cmbHistoricoE.SelectedIndex = 0
         txtHistoricoEC.Text = String.Empty
         txtQuantidadeE.Text = "1"
@@ -343,6 +345,7 @@ Partial Public Class frmGerenciarFull
     End Sub
 
     Private Sub LimparPanelSaida()
+        idES_rowSel_dgvUmDiz = -1
         If cmbHistoricoS.Items.Count > 0 Then cmbHistoricoS.SelectedIndex = 0
         txtHistoricoSC.Text = String.Empty
         txtQuantidadeS.Text = "1"
@@ -362,6 +365,7 @@ Partial Public Class frmGerenciarFull
     ''' the previous row is not loaded back in.
     ''' </summary>
     Private Sub ConfigurarNovaSaida()
+        idES_rowSel_dgvUmDiz = -1
         lblNovaSaida.Visible = True
         btnSalvarS.Enabled = False
         btnExcluirS.Enabled = False
@@ -381,6 +385,7 @@ Partial Public Class frmGerenciarFull
     End Sub
 
     Private Sub ConfigurarNovaEntrada()
+        idES_rowSel_dgvUmDiz = -1
         lblNovaEntrada.Visible = True
         btnSalvarE.Enabled = False
         btnExcluirE.Enabled = False

@@ -34,10 +34,10 @@ Partial Public Class frmGerenciarFull
         If lblNovaSaida.Visible = True And idES_rowSel_dgvUmDiz <= 0 Then
             strAnoAtual = Now.Year.ToString
             blnExiste_AnoLivro = False
-            ' The current year is compared as text with each loaded book year. If arrLivroVersao
-            ' is empty, the save is refused.
+            ' The current year is compared with the year of each loaded book (SaldoYYYY). If
+            ' arrLivroVersao is empty, the save is refused.
             For int1 = 0 To arrLivroVersao.Count - 1
-                strAnoLivroCaixa = arrLivroVersao.Item(int1).ToString
+                strAnoLivroCaixa = arrLivroVersao.Item(int1).ToString.Substring(5, 4)
                 If strAnoAtual = strAnoLivroCaixa Then
                     blnExiste_AnoLivro = True
                     Exit For
@@ -92,6 +92,21 @@ Partial Public Class frmGerenciarFull
             End If
         End If
 
+        If idES_rowSel_dgvUmDiz <= 0 Then
+            ' A new movement goes on today's row of the current year's book, with the chosen histórico.
+            Dim cmdHoje As New FbCommand("SELECT IdSaldo FROM Saldo" & Now.Year & " WHERE DiaSaldoAtual = @Dia", myConexaoF)
+            cmdHoje.Parameters.Add("@Dia", FbDbType.Date).Value = Now.Date
+            Try
+                myConexaoF.Open()
+                idSaldo_rowSel_dgvUmDiz = Convert.ToInt32(cmdHoje.ExecuteScalar())
+            Finally
+                myConexaoF.Close()
+            End Try
+            Dim cmbH As ComboBox = IIf(CType(sender, Button).Name.Equals("btnSalvarS"), cmbHistoricoS, cmbHistoricoE)
+            Dim dSetH As DataSet = IIf(CType(sender, Button).Name.Equals("btnSalvarS"), dSetHistoricoS, dSetHistoricoE)
+            If cmbH.SelectedIndex >= 0 Then idHistorico_rowSel_dgvUmDiz = Convert.ToInt32(dSetH.Tables(0).Rows(cmbH.SelectedIndex).Item(0))
+        End If
+
         '.......................................................
         'INICIAR OPERACAO COM BANCO DE DADOS
         '.......................................................
@@ -121,8 +136,8 @@ Partial Public Class frmGerenciarFull
 
         Dim myComando As FbCommand = New FbCommand(strSQLcomando, myConexaoF)
         If CType(sender, Button).Name.Equals("btnSalvarS") Then
-            ' IdSaldo and IdHistorico come from the fields set for the selected grid row, for
-            ' inserts as well as updates.
+            ' IdSaldo and IdHistorico come from the selected grid row, or for a new movement from
+            ' today's row and the chosen histórico (set above).
             myComando.Parameters.Add("@IdSaldo", FbDbType.Integer).Value = idSaldo_rowSel_dgvUmDiz
             myComando.Parameters.Add("@HistoricoES", FbDbType.Char, 50).Value = Trim(cmbHistoricoS.Text)
             myComando.Parameters.Add("@HistoricoComplementar", FbDbType.Char, 255).Value = Trim(txtHistoricoSC.Text)

@@ -72,7 +72,7 @@ Public Class frmIncluirAnoQualquer
         ' This is reset first so that every early exit below leaves the dialog reporting no valid
         ' year.
         anoValido = False
-        If Trim(txtDiaSaldoAnterior.Text) = String.Empty Then
+        If Trim(Replace(txtDiaSaldoAnterior.Text, "/", "")) = String.Empty Then
             ' & binds looser than -, so adding 2010 gives "31/12/2009". Convert.ToDateTime also
             ' follows the current culture, so a day-first culture is needed for this to parse.
             txtDiaSaldoAnterior.Text = "31/12/" & anoAincluir - 1
