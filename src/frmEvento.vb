@@ -641,7 +641,7 @@ Public Class frmEvento
                 Exit Sub
             ' Enter walks the same field order as ProcessTabKey.
             Case ChrW(Keys.Enter)
-                With CType(sender, TextBox)
+                With CType(sender, Control)
                     If .Name.Equals("txtNomeEvento") Then
                         Me.txtLocalEvento.Focus()
 
