@@ -39,6 +39,9 @@ Public Module Ajuda
         DatabaseFirebird_Embedded()
         strConexaoF = strConexaoF.Replace("Pooling=true", "Pooling=false").Replace("/eigreja.fdb", "/" & Path.GetFileName(banco))
         myConexaoF.ConnectionString = strConexaoF
+        For Each campo As FieldInfo In GetType(frmMainIni).Assembly.GetType("eIgreja.ModuloIgreja").GetFields()
+            If campo.FieldType Is GetType(DataSet) Then CType(campo.GetValue(Nothing), DataSet).Tables.Clear()
+        Next
         Mensagens.Clear()
         Respostas.Clear()
         AcaoForm = Nothing
