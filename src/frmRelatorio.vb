@@ -266,6 +266,7 @@ Public Class frmRelatorio
 
                 ' The opening balance defaults to "0,00" and is replaced only when the first row
                 ' of the previous-balance table has a non-null third column.
+                GetSaldoFromTableSaldoAnterior()
                 strSaldoAnterior = "0,00"
                 If dSetSaldoAnterior.Tables.Count > 0 Then
                     If dSetSaldoAnterior.Tables(0).Rows.Count > 0 Then
@@ -363,8 +364,8 @@ Public Class frmRelatorio
                 Dim parInfE_ As New Microsoft.Reporting.WinForms.ReportParameter("parInfE", strCnpjEmpresa)
                 Dim parSaldoAnterior As New Microsoft.Reporting.WinForms.ReportParameter("parSaldoAnterior", saldoAnterior_)
                 Dim parSaldoAtual As New Microsoft.Reporting.WinForms.ReportParameter("parSaldoAtual", saldoAtual_)
-                Dim parSumEntrada As New Microsoft.Reporting.WinForms.ReportParameter("parSumEntrada", "sEntrada")
-                Dim parSumSaida As New Microsoft.Reporting.WinForms.ReportParameter("parSumSaida", "sSaida")
+                Dim parSumEntrada As New Microsoft.Reporting.WinForms.ReportParameter("parSumEntrada", sEntrada_)
+                Dim parSumSaida As New Microsoft.Reporting.WinForms.ReportParameter("parSumSaida", sSaida_)
                 parameters_4(0) = parMes
                 parameters_4(1) = parNomeE_
                 parameters_4(2) = parEndE_
@@ -381,6 +382,7 @@ Public Class frmRelatorio
                 parAno = strSaldoVersao.Substring(5, 4)
                 ' Same opening and closing balance rules as the annual report. The data table,
                 ' however, holds rows appended from every yearly table by tstAnualTotal.
+                GetSaldoFromTableSaldoAnterior()
                 strSaldoAnterior = "0,00"
                 If dSetSaldoAnterior.Tables.Count > 0 Then
                     If dSetSaldoAnterior.Tables(0).Rows.Count > 0 Then
@@ -1079,6 +1081,7 @@ Public Class frmRelatorio
         ' Running balance: each row = previous + income − expense. An opening of 100 followed by
         ' income 50 gives 150, and a later expense of 30 gives 120.
         Dim somaSaldo As Decimal = SaldoAnteriorMensal
+        sumE = 0 : sumS = 0
         For i As Integer = 0 To dSetRelatorio.Tables(0).Rows.Count - 1
             Dim decEntrada As Decimal = 0.0#
             Dim decSaida As Decimal = 0.0#
@@ -1093,6 +1096,7 @@ Public Class frmRelatorio
             Else : decSaida = CDec(dSetRelatorio.Tables(0).Rows(i).Item(3))
             End If
             resultDecimal = (somaSaldo + decEntrada) - decSaida
+            sumE += decEntrada : sumS += decSaida
             somaSaldo = resultDecimal
             Dim resultDecimalFormatado As String = Format(resultDecimal, "###,###,##0.00")
             dSetRelatorio.Tables(0).Rows(i).Item(4) = resultDecimalFormatado
