@@ -59,7 +59,7 @@ Module ModuloIgreja
     Public strMovimentoVersao As String
     Public strMovExcluidoVersao As String
     Public strEstoqueAnteriorVersao As String
-    Public strItemValorUnitarioVersao As String
+    Public strItemValorUnitarioVersao As String = "ItemValorUnitario"
     Public strSumEntVersao As String
     Public strSumSaiVersao As String
 
@@ -2673,7 +2673,7 @@ Module ModuloIgreja
             strIVU += strItemValorUnitarioVersao
             strIVU += "  WHERE IdVU in (Select max(IdVU) AS idvuX from "
             strIVU += strItemValorUnitarioVersao
-            strIVU += " WHERE IdItem = parIdItem )"
+            strIVU += " WHERE IdItem = @parIdItem )"
             Dim cmdIVU As New FbCommand(strIVU, myConexaoF)
             cmdIVU.Parameters.Add("parIdItem", FbDbType.Integer).Value = IdItemX
             objAdaptadorF.SelectCommand = cmdIVU
@@ -2797,7 +2797,7 @@ Module ModuloIgreja
         Dim strTableName As String = strItemValorUnitarioVersao
         Dim strIns As String = "INSERT INTO "
         strIns += strTableName
-        strIns += "  (IdItem, VUentrada, VUsaida, DiaVU) VALUES (parIdItemCurrent, parValorUnitE, parValorunitS, parDiaMovimento)"
+        strIns += "  (IdItem, VUentrada, VUsaida, DiaVU) VALUES (@parIdItemCurrent, @parValorUnitE, @parValorunitS, @parDiaMovimento)"
         Dim cmdIns As New FbCommand(strIns, myConexaoF)
         cmdIns.Parameters.Add("parIdItemCurrent", FbDbType.Integer).Value = IdItemCurrent
         cmdIns.Parameters.Add("parValorUnitE", FbDbType.Numeric).Value = valorUnitE
