@@ -509,8 +509,8 @@ Partial Public Class frmGerenciarFull
         If rbEntrada.Checked Then
             ' Eighteen characters is the length of a masked CNPJ (00.000.000/0000-00). Any other
             ' non-empty length is labelled CPF, and an empty field adds no document at all.
-            If Trim(txtCpfCnpj.Text).Length = 0 Then
-                ' no problem at all
+            If txtCpfCnpj.MaskedTextProvider.AssignedEditPositionCount = 0 Then
+                ' no problem at all (an empty mask still shows its literals)
             ElseIf Trim(txtCpfCnpj.Text).Length = 18 Then
                 str00 = ", CNPJ-" & Trim(txtCpfCnpj.Text)
             Else

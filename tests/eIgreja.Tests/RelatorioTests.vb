@@ -144,4 +144,44 @@ Public Class RelatorioTests
         Assert.Equal(0, dSetRelatorio.Tables.Count)
         Assert.Equal(0, rel.DataSources.Count)
     End Sub
+    ''' <summary>Captures the viewer's report of the frmRelatorio that a job shows modally, then closes it.</summary>
+    Private Function RelatorioMostrado(ByVal job As Action) As LocalReport
+        Dim rel As LocalReport = Nothing
+        AcaoForm = Sub(frm)
+                       Dim r = TryCast(frm, frmRelatorio)
+                       If r IsNot Nothing Then rel = r.rpvLivro.LocalReport
+                       frm.Close()
+                   End Sub
+        job()
+        Return rel
+    End Function
+
+    <Fact>
+    Public Sub Relatorio_de_eventos_do_periodo()
+        Executar("INSERT INTO Evento (NomeEvento, DiaEvento) VALUES ('Retiro', '" & ano & "-01-10')")
+        Executar("INSERT INTO Participante (IdEvento, NomeParticipante) SELECT IdEvento, 'Carlos' FROM Evento")
+        Executar("INSERT INTO Owner (NomeOwner, EndOwner) VALUES ('Igreja', 'Rua das Flores, 10')")
+        PreencherEmpresa()
+        Using f As New frmEvento()
+            f.Show()
+            f.rbEvento.Checked = True
+            Dim rel = RelatorioMostrado(Sub() f.btnImprimir.PerformClick())
+            Assert.EndsWith("rptEvento.rdlc", rel.ReportPath)
+            Assert.Equal("Rua das Flores, 10", Par(rel, "parEndE"))
+            Assert.Equal("Carlos", Dados(rel).Rows(0)("NOMEPARTICIPANTE"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Recibo_do_movimento_da_pessoa()
+        Using f As New frmGerenciarFull()
+            f.Show()
+            f.cmbPessoa.SelectedIndex = 0
+            f.dgvUmDizimista.CurrentCell = f.dgvUmDizimista.Rows(0).Cells("ValorES")
+            Dim rel = RelatorioMostrado(Sub() f.btnReciboE.PerformClick())
+            Assert.EndsWith("rptRecibo.rdlc", rel.ReportPath)
+            Assert.StartsWith("     Recebi de Maria a", Par(rel, "parSacado"))
+            Assert.Equal("Dizimo", Dados(rel).Rows(0)("HistoricoES"))
+        End Using
+    End Sub
 End Class
