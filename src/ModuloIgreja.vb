@@ -788,6 +788,15 @@ Module ModuloIgreja
 
     End Function
 
+    ''' <summary>Switches a CPF/CNPJ box between the two masks, keeping the digits typed so far.</summary>
+    Sub TrocarMascaraCpfCnpj(ByVal txt As MaskedTextBox, ByVal cpf As Boolean)
+        txt.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
+        Dim strTexto As String = txt.Text
+        txt.Mask = IIf(cpf, "000,000,000-00", "00,000,000/0000-00")
+        txt.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+        txt.Text = strTexto
+    End Sub
+
     Function RetiraFormatacao(ByVal Valor As String) As String
 
         Dim strTemp As String = ""

@@ -27,17 +27,11 @@ Public Class frmEmpresa
     Private Sub rdCPF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdCnpj.CheckedChanged, rdCPF.CheckedChanged
         ''Seleciona o tipo de máscara para CPF ou CNPJ, mantendo os dígitos já digitados
         If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
-        txtCpfCnpj.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Dim strTexto As String = txtCpfCnpj.Text
-        txtCpfCnpj.Mask = IIf(rdCPF.Checked, "000,000,000-00", "00,000,000/0000-00")
-        txtCpfCnpj.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-        txtCpfCnpj.Text = strTexto
+        TrocarMascaraCpfCnpj(txtCpfCnpj, rdCPF.Checked)
     End Sub
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
-        txtCpfCnpj.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Dim cpfVazio As Boolean = Trim(txtCpfCnpj.Text) = ""
-        txtCpfCnpj.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+        Dim cpfVazio As Boolean = txtCpfCnpj.MaskedTextProvider.AssignedEditPositionCount = 0
 
         Dim strSQL As String
         If idOwner <= 0 Then

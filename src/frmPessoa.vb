@@ -57,11 +57,7 @@ Public Class frmPessoa
     Private Sub rdCPF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdCnpj.CheckedChanged, rdCPF.CheckedChanged
         ''Seleciona o tipo de máscara para CPF ou CNPJ, mantendo os dígitos já digitados
         If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
-        txtCpfCnpj.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Dim strTexto As String = txtCpfCnpj.Text
-        txtCpfCnpj.Mask = IIf(rdCPF.Checked, "000,000,000-00", "00,000,000/0000-00")
-        txtCpfCnpj.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-        txtCpfCnpj.Text = strTexto
+        TrocarMascaraCpfCnpj(txtCpfCnpj, rdCPF.Checked)
     End Sub
 
     Private Sub btnNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNovo.Click
@@ -140,9 +136,7 @@ Public Class frmPessoa
         End If
 
         ' An empty CPF/CNPJ is stored as an empty text, never as the mask's prompts.
-        txtCpfCnpj.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Dim cpfVazio As Boolean = Trim(txtCpfCnpj.Text) = ""
-        txtCpfCnpj.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+        Dim cpfVazio As Boolean = txtCpfCnpj.MaskedTextProvider.AssignedEditPositionCount = 0
         Dim cpfcnpj As String = IIf(cpfVazio, "", txtCpfCnpj.Text)
         If Not cpfVazio AndAlso VerificarSeExisteCpf(cpfcnpj) <> -1 Then
             txtCpfCnpj.Focus()
