@@ -228,7 +228,7 @@ Module ModuloIgreja
         Dim strDatabasePath As String = strAppPath + "\eigreja.fdb"
         Dim fiDatabase As New FileInfo(strDatabasePath)
         If fiDatabase.Exists Then
-            strConexaoF = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=true;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
+            strConexaoF = "User=SYSDBA;Password=masterkey;Datasource=localhost;Port=3050;Dialect=3;Charset=NONE;Role=;Connection lifetime=15;Pooling=false;MinPoolSize=0;MaxPoolSize=50;Packet Size=8192;ServerType=1;Database="
             strConexaoF += Application.StartupPath + "/eigreja.fdb"
             myConexaoF.ConnectionString = strConexaoF
             Return True
@@ -2201,7 +2201,7 @@ Module ModuloIgreja
             CmdHistorico.Parameters.Add("@ES", FbDbType.Char).Value = "F"
 
             objAdaptadorF.SelectCommand = CmdHistorico
-            objAdaptadorF.Fill(dSetHistoricoS, "historico")
+            objAdaptadorF.Fill(dSetHistoricoS, "historicoS")
         Catch ex As Exception
             MsgBox("Banco de dados com problemas." & vbCrLf & "O sistema retornou -Preencher-dSetHistoricoS: " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO...")
         Finally
@@ -2219,7 +2219,7 @@ Module ModuloIgreja
             CmdHistoricoE.Parameters.Add("@ES", FbDbType.Char).Value = "T"
 
             objAdaptadorF.SelectCommand = CmdHistoricoE
-            objAdaptadorF.Fill(dSetHistoricoE, "historico")
+            objAdaptadorF.Fill(dSetHistoricoE, "historicoE")
         Catch ex As Exception
             MsgBox("Banco de dados com problemas." & vbCrLf & "O sistema retornou -Preencher-dSetHistoricoE: " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO...")
         Finally

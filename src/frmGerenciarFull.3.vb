@@ -522,7 +522,6 @@ ultimoRegistro:
             Dim valor As Integer = Convert.ToInt32(dSetPessoa_Gerenciar.Tables(0).Rows(linha).Item(0))
             If valor = intIdPessoa Then
                 Me.cmbPessoa.SelectedIndex = linha
-                Me.cmbPessoa.SelectedItem = DisplayRectangle
                 Exit For
             End If
         Next

@@ -1553,11 +1553,11 @@ Public Class frmRelatorio
     End Sub
 
     ''' <summary>
-    ''' Hide keeps the form instance and its loaded data, so reopening shows the last state instead
-    ''' of a new form.
+    ''' Close ends ShowDialog; a modal default instance is not disposed, so it keeps its loaded data
+    ''' and reopening shows the last state instead of a new form.
     ''' </summary>
     Private Sub tstFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstFechar.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
 

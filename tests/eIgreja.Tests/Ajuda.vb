@@ -26,8 +26,8 @@ Public Module Ajuda
 
     Private numero As Integer
 
-    ''' <summary>Points the program at a new copy of the database the build made (without pooling,
-    ''' so no engine attachment outlives its test) and clears the module's state.</summary>
+    ''' <summary>Points the program at a new copy of the database the build made and clears the
+    ''' module's state.</summary>
     Public Sub BancoNovo()
         If tmr Is Nothing Then
             tmr = New Timer With {.Interval = 50}
@@ -37,7 +37,7 @@ Public Module Ajuda
         Dim banco As String = Path.Combine(Application.StartupPath, "teste" & numero & ".fdb")
         File.Copy(Path.Combine(Application.StartupPath, "modelo", "eigreja.fdb"), banco, True)
         DatabaseFirebird_Embedded()
-        strConexaoF = strConexaoF.Replace("Pooling=true", "Pooling=false").Replace("/eigreja.fdb", "/" & Path.GetFileName(banco))
+        strConexaoF = strConexaoF.Replace("/eigreja.fdb", "/" & Path.GetFileName(banco))
         myConexaoF.ConnectionString = strConexaoF
         For Each campo As FieldInfo In GetType(frmMainIni).Assembly.GetType("eIgreja.ModuloIgreja").GetFields()
             If campo.FieldType Is GetType(DataSet) Then CType(campo.GetValue(Nothing), DataSet).Tables.Clear()

@@ -139,4 +139,21 @@ Public Class CadastrosTests
             Assert.Equal(My.Computer.Name & ":" & Application.StartupPath & "\eigreja.fdb", f.txtNome.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Historicos_de_frmHistorico_e_do_livro_caixa_sao_os_mesmos()
+        Cadastros()
+        Using h As New frmHistorico(), f As New frmMainFlow()
+            h.Show()
+            f.Show()
+            Assert.Equal(1, f.cmbHistorico.Items.Count)
+            h.rbEntrada.PerformClick()
+            h.btnNovoHistorico.PerformClick()
+            h.txtCodHistorico.Text = "1.2"
+            h.txtHistorico.Text = "Oferta"
+            h.btnSalvarHistorico.PerformClick()
+            Assert.Equal(2, h.dgvHE.Rows.Count)
+            Assert.Equal(2, f.cmbHistorico.Items.Count)
+        End Using
+    End Sub
 End Class

@@ -63,6 +63,7 @@ Public Class GerenciarTests
             f.cmbPessoa.SelectedIndex = 0
             f.txtComentario.Text = "novo comentario"
             f.btnAlterar.PerformClick()
+            Assert.Equal(0, f.cmbPessoa.SelectedIndex)
         End Using
         Assert.Equal("novo comentario", Executar("SELECT ComentarioPessoa FROM Pessoa"))
         Assert.Equal("", Executar("SELECT CpfCnpj FROM Pessoa"))

@@ -184,4 +184,14 @@ Public Class RelatorioTests
             Assert.Equal("Dizimo", Dados(rel).Rows(0)("HistoricoES"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Fechar_devolve_a_janela_principal()
+        AcaoForm = Sub(frm) CType(frm, frmRelatorio).tstFechar.PerformClick()
+        Using principal As New Form(), r As New frmRelatorio()
+            principal.Show()
+            r.ShowDialog()
+            Assert.True(principal.Enabled)
+        End Using
+    End Sub
 End Class
