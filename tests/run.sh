@@ -5,8 +5,8 @@ export LANG=pt_BR.UTF-8 MONO_IOMAP=all HOME="${TMPDIR:-/tmp}/eigreja-home"
 mkdir -p "$HOME/.config"
 rm -f teste*.fdb
 rm -f resultado.txt
-# The embedded Firebird engine can hang the process at exit after the summary is printed,
-# so the runner is stopped once its summary line is there.
+# The runner can crash at exit after the summary is printed (Mono finalizes the test forms after
+# GDI+ has shut down), so the result is read from the summary line and the runner is stopped there.
 xvfb-run -a -s "-screen 0 1280x800x24" mono xunit.console.exe eIgreja.Tests.dll -noshadow -appdomains denied -verbose "$@" > resultado.txt 2>&1 &
 runner=$!
 tail -n +1 -f resultado.txt --pid=$runner &
