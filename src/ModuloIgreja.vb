@@ -2897,6 +2897,7 @@ Module ModuloIgreja
             objAdaptadorF.Fill(dSetParticipante, "Participante")
         Catch ex As Exception
             MsgBox(ex.Message)
+            If dSetParticipante.Tables.Count = 0 Then dSetParticipante.Tables.Add("Participante")
         Finally
             myConexaoF.Close()
         End Try

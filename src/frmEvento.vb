@@ -482,7 +482,7 @@ Public Class frmEvento
         'String SQL -----------------------------------------
         Dim strSQL As String = _
             "INSERT INTO Evento (NomeEvento,  DiaEvento, ResponsavelEvento, LocalEvento,  ObsEvento) " & _
-               "VALUES (@NomeEvento,  @DiaEvento, @ResponsavelEvento, @LocalEvento,  @ObsEvento)"
+               "VALUES (@NomeEvento,  @DiaEvento, @ResponsavelEvento, @LocalEvento,  @ObsEvento) RETURNING IdEvento"
 
         'Evento------------------------------------------
         Dim objComando As New FbCommand(strSQL, myConexaoF)
@@ -495,29 +495,14 @@ Public Class frmEvento
         objComando.Parameters.Add("@LocalEvento", FbDbType.VarChar, 50).Value = Trim$(txtLocalEvento.Text)
         objComando.Parameters.Add("@ObsEvento", FbDbType.VarChar, 255).Value = Trim$(txtObsEvento.Text)
 
-        Dim linhasAfetadas As Integer
+        ' RETURNING gives the id of the row just inserted.
+        Dim IdEventox As Integer = -1
         Try
             myConexaoF.Open()
-            linhasAfetadas = objComando.ExecuteNonQuery()
+            IdEventox = Convert.ToInt32(objComando.ExecuteScalar())
         Catch ex As Exception
             MsgBox("Evento não foi incluído. O sistema retornou: " & ex.Message, MsgBoxStyle.Information, "Erro...")
             Return -1
-        Finally
-            myConexaoF.Close()
-            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-        End Try
-
-        Dim IdEventox As Integer = -1
-        ' The highest IdEvento is taken as the id of the row just inserted. If this query fails,
-        ' the method returns -1 and the caller stops before refreshing the grid, though the insert
-        ' is not undone here.
-        strSQL = "SELECT MAX(IdEvento) FROM Evento"
-        objComando = New FbCommand(strSQL, myConexaoF)
-        Try
-            myConexaoF.Open()
-            IdEventox = Convert.ToInt32(objComando.ExecuteScalar)
-        Catch ex As Exception
-            IdEventox = -1
         Finally
             myConexaoF.Close()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -631,7 +616,7 @@ Public Class frmEvento
         End If
 
         Select Case e.KeyChar
-            Case "-" To "/"
+            Case "-", "/"
 
             Case "."
                 btnSalvar.Enabled = True
@@ -861,7 +846,7 @@ Public Class frmEvento
     End Function
 
     Public Sub Preencher_dSetEvento(ByVal dteIni As Date, ByVal dteFin As Date)
-        ' Clearing first means a failed query leaves dSetEvento with no tables.
+        ' Clearing first; a failed query leaves an empty Evento table for the callers to bind.
         If dSetEvento.Tables.Count > 0 Then dSetEvento.Tables.Clear()
 
         Try
@@ -880,8 +865,9 @@ Public Class frmEvento
             objAdaptadorF.Fill(dSetEvento, "Evento")
 
         Catch ex As Exception
-            ' Errors are only shown; nothing is returned to tell the caller the fill failed.
+            ' Errors are only shown; the callers get an empty list.
             MsgBox(ex.Message)
+            If dSetEvento.Tables.Count = 0 Then dSetEvento.Tables.Add("Evento")
         Finally
             myConexaoF.Close()
         End Try

@@ -433,8 +433,7 @@ Public Class frmEventoParticipantes
         If IdParticipanteSelecionado <= 0 Then
             ' é NOVO
             IdParticipanteX = SalvarNovoParticipante()
-            ' -1 means the insert or the id lookup failed; a message has already been shown where
-            ' the insert failed.
+            ' -1 means the insert failed; a message has already been shown.
             If IdParticipanteX <= 0 Then
                 Exit Sub
             End If
@@ -481,9 +480,8 @@ Public Class frmEventoParticipantes
     End Sub
 
     ''' <summary>
-    ''' Inserts the participant for the current event. Returns the new id, or -1 if the insert
-    ''' fails. The id is not read from the insert itself; it is taken as the highest IdParticipante
-    ''' in the whole table.
+    ''' Inserts the participant for the current event. Returns the new id, read from the insert
+    ''' itself, or -1 if the insert fails.
     ''' </summary>
     Private Function SalvarNovoParticipante() As Integer
         ' ============================================================================================
@@ -500,7 +498,7 @@ Public Class frmEventoParticipantes
                                "(@IdEvento, @NomeParticipante,  " & _
                                  "@TelParticipante, @EmailParticipante, @LocalParticipante,  " & _
                                  "@ObsParticipante" & _
-                                 ")"
+                                 ") RETURNING IdParticipante"
 
         cmdSQLParticipante = New FbCommand(sSqlParticipante, myConexaoF)
         cmdSQLParticipante.Parameters.Add("@IdEvento", FbDbType.Integer).Value = IdEventoSelecionado
@@ -512,12 +510,13 @@ Public Class frmEventoParticipantes
         cmdSQLParticipante.Parameters.Add("@LocalParticipante", FbDbType.VarChar, 50).Value = Trim(txtEndParticipante.Text)
         cmdSQLParticipante.Parameters.Add("@ObsParticipante", FbDbType.VarChar, 255).Value = Trim(txtObsParticipante.Text)
 
-        ' salvar Participante 
+        ' salvar Participante; RETURNING gives the id of this very row
+        Dim IdParticipanteXX As Integer = -1
         Try
             myConexaoF.Open()
 
             ' testando....
-            Dim executouOK As Integer = cmdSQLParticipante.ExecuteNonQuery()
+            IdParticipanteXX = Convert.ToInt32(cmdSQLParticipante.ExecuteScalar())
         Catch myerror As Exception
             MsgBox("Participante não foi incluído. O sistema retornou: " & myerror.Message, vbInformation, "Erro...")
             ' The Finally block still runs after this Return, so the connection is closed and the
@@ -532,29 +531,6 @@ Public Class frmEventoParticipantes
             Cursor.Current = Cursors.Default
         End Try
 
-        ' ==============================================================
-        ' Obtendo o Id do novo Participante 
-        Dim IdParticipanteXX As Integer = -1
-        ' If this query fails, the insert has already been stored, but the caller gets -1 and
-        ' skips the grid refresh.
-        Dim sSqlId As String = "SELECT MAX(IdParticipante) FROM Participante"
-        Dim cmdSQLId As New FbCommand(sSqlId, myConexaoF)
-
-        Try
-            myConexaoF.Open()
-
-            ' validando Insert....
-            IdParticipanteXX = Convert.ToInt32(cmdSQLId.ExecuteScalar)
-
-        Catch myerror As Exception
-            IdParticipanteXX = -1
-
-        Finally
-            ' fechando conexão com bd
-            myConexaoF.Close()
-            ' config cursor -volta a forma padrão
-            Cursor.Current = Cursors.Default
-        End Try
         Return IdParticipanteXX
     End Function
 

@@ -347,8 +347,8 @@ Public Class frmHistorico
     End Function
 
     ''' <summary>
-    ''' Inserts a new row of the checked kind and returns its id. Returns -1 after showing a message
-    ''' when either the insert or the id lookup fails.
+    ''' Inserts a new row of the checked kind and returns its id, read from the insert itself.
+    ''' Returns -1 after showing a message when the insert fails.
     ''' </summary>
     Public Function SalvarNovoHistorico() As Integer
 
@@ -366,7 +366,7 @@ Public Class frmHistorico
 
         sqlHIns = "INSERT INTO Historico ( " & _
                     "CodHistorico, NomeHistorico, ESHistorico ) " & _
-                    "VALUES (@CodHistorico, @NomeHistorico, @ESHistorico)"
+                    "VALUES (@CodHistorico, @NomeHistorico, @ESHistorico) RETURNING IdHistorico"
 
 
         comando = New FbCommand(sqlHIns, myConexaoF)
@@ -376,44 +376,18 @@ Public Class frmHistorico
 
         Try
             myConexaoF.Open()
-            Dim LinhasAfetadas As Integer = comando.ExecuteNonQuery()
-            'Testar numero de registros incluidos!
-            If Not LinhasAfetadas = 1 Then
+            'Obter o ID feito no servidor para esta linha (RETURNING)
+            Dim IdEntradaServidor As Integer = Convert.ToInt32(comando.ExecuteScalar())
+            'Testar se foi incluido!
+            If IdEntradaServidor <= 0 Then
                 MsgBox("O Histórico  NÃO foi incluído.", MsgBoxStyle.Information, "ERRO no banco de dados...")
                 Return -1
             End If
+            Return IdEntradaServidor
         Catch ex As Exception
             MsgBox("ERRO de acesso ao banco de dados. Histórico NÃO foi incluido." & _
                    vbCrLf & "Aviso ao administrador: -SalvarNovoHistorico -" & vbCrLf & _
                    ex.Message & vbCrLf, MsgBoxStyle.Critical, "ERRO ao incluir histórico...")
-            Return -1
-        Finally
-            myConexaoF.Close()
-            Cursor.Current = Cursors.Default
-        End Try
-
-        'Recuperar Identity ID do servidor
-        Dim sqlIdH As String
-        ' The new id is taken as the highest IdHistorico in the table. That is the inserted row as
-        ' long as ids grow and no other insert comes between the two commands.
-        sqlIdH = "SELECT MAX(IdHistorico) FROM Historico"
-
-        Dim comandoHIdMax As FbCommand
-        comandoHIdMax = New FbCommand(sqlIdH, myConexaoF)
-
-        Dim IdEntradaServidor As Integer
-
-        Try
-            myConexaoF.Open()
-            'Obter o ID feito no servidor
-            IdEntradaServidor = Convert.ToInt32(comandoHIdMax.ExecuteScalar)
-            Return IdEntradaServidor
-
-        Catch ex As Exception
-            MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & _
-                   "Aviso ao administrador: -SalvarNovoHistorico- get Id -" & vbCrLf & _
-                    ex.Message, MsgBoxStyle.Critical, "ERRO...")
-
             Return -1
         Finally
             myConexaoF.Close()

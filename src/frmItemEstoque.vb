@@ -93,7 +93,7 @@ Public Class frmItemEstoque
 
         Dim strSQL As String
         If idItemSel <= 0 Then
-            strSQL = "INSERT INTO Item (CodItem, NomeItem, IdUnidade, IdFornecedor, VUentrada, VUsaida) VALUES (@Cod, @Nome, @IdUnidade, @IdFornecedor, @VUentrada, @VUsaida)"
+            strSQL = "INSERT INTO Item (CodItem, NomeItem, IdUnidade, IdFornecedor, VUentrada, VUsaida) VALUES (@Cod, @Nome, @IdUnidade, @IdFornecedor, @VUentrada, @VUsaida) RETURNING IdItem"
         Else
             strSQL = "UPDATE Item SET CodItem=@Cod, NomeItem=@Nome, IdUnidade=@IdUnidade, IdFornecedor=@IdFornecedor, VUentrada=@VUentrada, VUsaida=@VUsaida WHERE IdItem=@IdItem"
         End If
@@ -107,8 +107,7 @@ Public Class frmItemEstoque
         cmd.Parameters.Add("@IdItem", FbDbType.Integer).Value = idItemSel
         Try
             myConexaoF.Open()
-            cmd.ExecuteNonQuery()
-            If idItemSel <= 0 Then idItemSel = Convert.ToInt32(New FbCommand("SELECT MAX(IdItem) FROM Item", myConexaoF).ExecuteScalar())
+            If idItemSel <= 0 Then idItemSel = Convert.ToInt32(cmd.ExecuteScalar()) Else cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("ERRO ao acessar o banco de dados. O sistema retornou: " + vbCrLf + ex.Message, MsgBoxStyle.Critical, "ERRO...")
             Exit Sub

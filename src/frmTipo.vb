@@ -203,7 +203,7 @@ Public Class frmTipo
     ''' negative value as "nothing saved".
     ''' </summary>
     Private Function SalvarTipoIncluido() As Integer
-        Dim strT0 As String = "INSERT INTO Tipo ( NomeTipo, ComentarioTipo ) VALUES (@NomeTipo, @ComentarioTipo)"
+        Dim strT0 As String = "INSERT INTO Tipo ( NomeTipo, ComentarioTipo ) VALUES (@NomeTipo, @ComentarioTipo) RETURNING IdTipo"
         Dim cmdF As New FbCommand(strT0, myConexaoF)
 
         ' Both values are trimmed, so the stored name matches the trimmed form used by the
@@ -215,12 +215,14 @@ Public Class frmTipo
 
         Try        '2. Incluir 
             myConexaoF.Open()
-            Dim intRet As Integer = cmdF.ExecuteNonQuery()
-            ' Anything other than exactly one inserted row is reported as a failure.
-            If intRet <> 1 Then
+            '1. o ID desta linha vem do próprio INSERT (RETURNING)
+            Dim intRet As Integer = Convert.ToInt32(cmdF.ExecuteScalar())
+            ' No id back means no row was inserted, reported as a failure.
+            If intRet <= 0 Then
                 MsgBox("O Tipo  NÃO foi incluído.", vbOKOnly + MsgBoxStyle.Information, "ERRO no banco de dados...")
                 Return -1
             End If
+            Return intRet
 
         Catch ex As Exception
             MsgBox("O Tipo de PessoaF/J NÃO foi incluído." & vbCrLf & "O sistema retornou: " & ex.Message, vbOKOnly + MsgBoxStyle.Information, "ERRO...")
@@ -228,30 +230,6 @@ Public Class frmTipo
 
         Finally
             myConexaoF.Close()                      'Fecha a conexao aberta anteriormente
-            Cursor.Current = Cursors.Default
-
-        End Try
-
-        '1. pegar o último ID...
-        Dim strT1 As String = "SELECT MAX(IdTipo) FROM Tipo"
-        ' The new id is read as the highest IdTipo after the insert. This relies on the inserted
-        ' row holding that highest value.
-        Dim cmdF2 As New FbCommand(strT1, myConexaoF)
-        Try
-
-            myConexaoF.Open()
-            Dim val As Integer = Convert.ToInt32(cmdF2.ExecuteScalar())
-            Return val
-
-
-        Catch ex As Exception
-            MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & "O sistema retornou - SalvarTipoIncluído-get Id: " & vbCrLf & ex.Message, vbOKOnly + MsgBoxStyle.Critical, "ERRO...")
-            Return -1
-
-
-        Finally
-            myConexaoF.Close()
-
             Cursor.Current = Cursors.Default
 
         End Try

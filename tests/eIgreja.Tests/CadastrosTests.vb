@@ -90,12 +90,24 @@ Public Class CadastrosTests
             f.btnSalvar.PerformClick()
             Assert.Equal(New Date(Now.Year, 1, 12), Executar("SELECT DiaEvento FROM Evento"))
 
+            'Outro usuário inclui um participante (de outro evento) logo depois desta inclusão
+            Dim outroUsuario As StateChangeEventHandler =
+                Sub(s, ev)
+                    If ev.CurrentState = ConnectionState.Open AndAlso Convert.ToInt32(Executar("SELECT COUNT(*) FROM Participante")) = 1 Then
+                        Executar("INSERT INTO Participante (IdEvento, NomeParticipante) VALUES (" & (id + 1) & ", 'Outro')")
+                    End If
+                End Sub
             AcaoForm = Sub(frm)
                            Dim p = TryCast(frm, frmEventoParticipantes)
                            If p Is Nothing Then frm.Close() : Return
                            p.btnNovo.PerformClick()
-                           p.txtNomeParticipante.Text = "Carlos"
+                           p.txtNomeParticipante.Text = "Carl"
                            p.txtEmailParticipante.Text = "c@x.org"
+                           Digitar(p.txtNomeParticipante, "l"c)
+                           AddHandler myConexaoF.StateChange, outroUsuario
+                           p.btnSalvar.PerformClick()
+                           RemoveHandler myConexaoF.StateChange, outroUsuario
+                           p.txtNomeParticipante.Text = "Carlos"
                            Digitar(p.txtNomeParticipante, "s"c)
                            p.btnSalvar.PerformClick()
                            p.btnSalvar.Enabled = False
@@ -103,11 +115,16 @@ Public Class CadastrosTests
                        End Sub
             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.picEditarParticipante, {EventArgs.Empty})
             Assert.Equal("Carlos", Executar("SELECT NomeParticipante FROM Participante WHERE IdEvento = " & id))
+            Assert.Equal("Outro", Executar("SELECT NomeParticipante FROM Participante WHERE IdEvento = " & (id + 1)))
 
             f.mskDiaInicial.Text = "01/02/" & Now.Year
             f.btnListar.PerformClick()
             Assert.Equal(0, dSetEvento.Tables(0).Rows.Count)
             f.mskDiaInicial.Text = "01/01/" & Now.Year
+            myConexaoF.ConnectionString = strConexaoF.Replace(".fdb", "-sem.fdb")
+            f.btnListar.PerformClick()
+            Assert.Equal(0, dSetEvento.Tables(0).Rows.Count)
+            myConexaoF.ConnectionString = strConexaoF
             f.btnListar.PerformClick()
             Assert.Equal(1, dSetEvento.Tables(0).Rows.Count)
 
