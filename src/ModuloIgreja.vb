@@ -1354,7 +1354,7 @@ Module ModuloIgreja
             r = cmdInsert.ExecuteNonQuery
 
         Catch ex As Exception
-
+            MsgBox("ERRO ao gravar o saldo anterior. O sistema retornou: " & vbCrLf & ex.Message, MsgBoxStyle.Information, "Erro...")
         Finally
             myConexaoF.Close()
         End Try
@@ -2160,7 +2160,7 @@ Module ModuloIgreja
             myConexaoF.Open()
             Dim newId As Integer
             Dim objNewId As Object = ComandSetPes.ExecuteScalar()
-            If objNewId Is DBNull.Value Then
+            If objNewId Is Nothing OrElse objNewId Is DBNull.Value Then
                 Return -1
             Else
                 newId = Convert.ToInt32(objNewId)
@@ -2186,6 +2186,7 @@ Module ModuloIgreja
             objAdaptadorF.SelectCommand = CmdES
             objAdaptadorF.Fill(dSetES, "InOut")
         Catch ex As Exception
+            MsgBox("Banco de dados com problemas." & vbCrLf & "O sistema retornou -PreencherDSetES: " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO...")
         Finally
             myConexaoF.Close()
         End Try
@@ -2332,7 +2333,7 @@ Module ModuloIgreja
                 ElseIf number = 0 Then
                     Return getDecimal(Convert.ToByte(strCentavos)) & "Centavos"
                 End If
-                Return getInteger(number) & "Reais e " & getDecimal(Convert.ToByte(strCentavos)) & "Centavos"
+                Return RTrim(getInteger(number)) & " Reais e " & getDecimal(Convert.ToByte(strCentavos)) & "Centavos"
             Else
                 If number = 1 Then Return "Hum Real"
                 Return getInteger(number) & " Reais"
@@ -2811,12 +2812,13 @@ Module ModuloIgreja
         cmdIns.Parameters.Add("parIdItemCurrent", FbDbType.Integer).Value = IdItemCurrent
         cmdIns.Parameters.Add("parValorUnitE", FbDbType.Numeric).Value = valorUnitE
         cmdIns.Parameters.Add("parValorUnitS", FbDbType.Numeric).Value = valorUnitS
-        cmdIns.Parameters.Add("parDiaMovimento", FbDbType.Date).Value = Now
+        cmdIns.Parameters.Add("parDiaMovimento", FbDbType.Date).Value = diaMovimento
         Try
             myConexaoF.Open()
             Dim r As Integer
             r = cmdIns.ExecuteNonQuery
         Catch ex As Exception
+            MsgBox("ERRO ao gravar o valor unitário. O sistema retornou: " & vbCrLf & ex.Message, MsgBoxStyle.Information, "Erro...")
         Finally
             myConexaoF.Close()
             Windows.Forms.Cursor.Current = Cursors.Default

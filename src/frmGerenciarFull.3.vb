@@ -274,6 +274,7 @@ ultimoRegistro:
         ' ao subir de pessoa somar em variavel lblSompEntrada
 
         If dSetES_Gerenciar.Tables.Count > 0 Then dSetES_Gerenciar.Tables.Clear()
+        dSetES_Gerenciar = dSetES.Copy
 
         Dim view2 As New DataView()
         dSetES_Gerenciar.Tables(0).DefaultView.Sort = "IdPessoa ASC"
@@ -294,7 +295,9 @@ ultimoRegistro:
         Dim intPessoaAtual, intLocalES As Integer
 
         Dim pessoa As Integer = 0
-        intPessoaAtual = Convert.ToInt32(dSetPessoa_Gerenciar.Tables(0).Rows(pessoa).Item(0))
+        ' The walk needs the persons in IdPessoa order; the table itself stays in name order.
+        Dim viewPessoa As New DataView(dSetPessoa_Gerenciar.Tables(0), "", "IdPessoa ASC", DataViewRowState.CurrentRows)
+        intPessoaAtual = Convert.ToInt32(viewPessoa(pessoa).Item(0))
 
         Dim vetorN(intQtosElementos) As Decimal  ' de entrada
         Dim vetorP(intQtosElementos) As Decimal
@@ -313,7 +316,7 @@ ultimoRegistro:
 RepetindoCascata:
                     pessoa += 1
                     If pessoa > intQtosElementos Then GoTo ultimoRegistro
-                    intPessoaAtual = Convert.ToInt32(dSetPessoa_Gerenciar.Tables(0).Rows(i2).Item(0).ToString)
+                    intPessoaAtual = Convert.ToInt32(viewPessoa(pessoa).Item(0).ToString)
                     vetorN(pessoa) = 0
                     vetorP(pessoa) = 0
 proxP:

@@ -29,9 +29,9 @@ Partial Public Class frmGerenciarFull
         Dim strAnoLivroCaixa As String
         Dim blnExiste_AnoLivro As Boolean
         Dim int1 As Integer
-        ' The year-book check runs only when saving a new movement while the new-exit label is
-        ' visible. Updating an existing movement (id > 0) skips it.
-        If lblNovaSaida.Visible = True And idES_rowSel_dgvUmDiz <= 0 Then
+        ' The year-book check runs when saving a new movement, entry or exit. Updating an existing
+        ' movement (id > 0) skips it.
+        If idES_rowSel_dgvUmDiz <= 0 Then
             strAnoAtual = Now.Year.ToString
             blnExiste_AnoLivro = False
             ' The current year is compared with the year of each loaded book (SaldoYYYY). If
@@ -517,8 +517,8 @@ Partial Public Class frmGerenciarFull
                 str00 = ", CPF-" & Trim(txtCpfCnpj.Text)
             End If
         Else
-            ' For an exit, the document printed after the person's name is the organisation's
-            ' CPF/CNPJ, chosen by the same length rule.
+            ' For an exit, the organisation is the payer: its name and CPF/CNPJ, chosen by the
+            ' same length rule.
             If Trim(strCnpjEmpresa).Length = 0 Then
                 ' no problem at all
             ElseIf Trim(strCnpjEmpresa).Length = 18 Then
@@ -533,9 +533,11 @@ Partial Public Class frmGerenciarFull
         ' str0 completa
         Dim str0 As String = "     Recebi de "
         If rbEntrada.Checked Then
+            str0 = str0 & Trim(cmbPessoa.Text)
         Else
+            str0 = str0 & Trim(strNomeEmpresa)
         End If
-        str0 = str0 & Trim(cmbPessoa.Text) & str00
+        str0 = str0 & str00
         '.....parte 4...........ao enviar valor.....................
         'levar em conta se eh entrada ou Saida
         If rbEntrada.Checked Then

@@ -501,9 +501,6 @@ Public Class frmHistorico
             rbSel.Checked = True
         End If
 
-        ' Changing kind drops any loaded record, so the next Save inserts.
-        intIdHistorico = -1
-
         ' Branches on the control name, so renaming either radio button makes both branches skip.
         If (rbSel.Name = "rbEntrada") Then
             dgvHE.Enabled = True
@@ -526,6 +523,10 @@ Public Class frmHistorico
             txtCodHistorico.Text = ""
             txtHistorico.Text = ""
         End If
+
+        ' Changing kind drops any loaded record, so the next Save inserts. Set after ClearSelection,
+        ' whose SelectionChanged would load the old row's id again.
+        intIdHistorico = -1
 
     End Sub
 
@@ -556,7 +557,9 @@ Public Class frmHistorico
 
         Catch ex As Exception
             MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO no banco de dados...")
-            ' On a load failure the grid keeps its old DataSource and the column setup is skipped.
+            ' On a load failure the grid keeps its old DataSource and the column setup is skipped;
+            ' an empty list is left for the duplicate check.
+            If dSetHistoricoE.Tables.Count = 0 Then dSetHistoricoE.Tables.Add("historicoE")
             Exit Sub
         Finally
             myConexaoF.Close()
@@ -596,6 +599,7 @@ Public Class frmHistorico
             objAdaptadorF.Fill(dSetHistoricoS, "historicoS")
         Catch ex As Exception
             MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO no banco de dados...")
+            If dSetHistoricoS.Tables.Count = 0 Then dSetHistoricoS.Tables.Add("historicoS")
             Exit Sub
         Finally
             myConexaoF.Close()

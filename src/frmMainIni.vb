@@ -750,7 +750,6 @@ ModuleFree:
                 Case "mnuItem"
                     itemMnu.Enabled = False
             End Select
-            Exit For
         Next
     End Sub
 

@@ -1032,7 +1032,10 @@ Public Class frmRelatorio
                     saldoAtual = 0
                 Else
                     saldoAtual = CDec(dSetMes.Tables(0).Rows(it).Item(5))
-                    dSomaSaldoAtualMensal = CDec(dSetMes.Tables(0).Rows(it).Item(3))
+                End If
+                If DBNull.Value.Equals(dSetMes.Tables(0).Rows(it).Item(3)) Then : dSomaSaldoAtualMensal = 0 'Entrada
+                ElseIf dSetMes.Tables(0).Rows(it).Item(3) Is Nothing Then : dSomaSaldoAtualMensal = 0
+                Else : dSomaSaldoAtualMensal = CDec(dSetMes.Tables(0).Rows(it).Item(3))
                 End If
                 sEntradas = sEntradas + CDbl(dSomaSaldoAtualMensal)
                 If DBNull.Value.Equals(dSetMes.Tables(0).Rows(it).Item(4)) Then : dSomaSaidas = 0
@@ -1160,8 +1163,7 @@ Public Class frmRelatorio
 
     ''' <summary>
     ''' mes is 1-based. Returns a three-item list whose index 2 callers use as the opening balance
-    ''' of the month. An empty list after January or a missing previous-balance table makes
-    ''' arrSaldo.Item(1) below throw.
+    ''' of the month. January with no previous-balance row opens at [0, 0, 0].
     ''' </summary>
     Private Function SaldoAnterior_ReportMensal(ByVal mes As Integer) As ArrayList
         Dim arrSaldo As New ArrayList
@@ -1179,6 +1181,7 @@ Public Class frmRelatorio
                     Return arrSaldo
                 End If
             End If
+            If mes = 1 Then Return New ArrayList({0, 0, 0})
         End If
 
         ''VERIFICAR O ANO DE SALDOANTERIORFINAL ULTIMO DIA - SE ANO DIFERENTE - ok.
@@ -1726,9 +1729,10 @@ Public Class frmRelatorio
     End Sub
 
     ''' <summary>
-    ''' This handler sets no reportIndex, so it renders whichever report was last selected.
+    ''' The manual receipt, from arrRecibo and dSetTotais.
     ''' </summary>
     Private Sub tstReciboManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstReciboManual.Click
+        reportIndex = 20171
         PreencherReport()
     End Sub
 

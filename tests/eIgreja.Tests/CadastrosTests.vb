@@ -67,6 +67,18 @@ Public Class CadastrosTests
             f.dgvHE.Rows(0).Selected = True
             f.btnExcluirHistorico.PerformClick()
             Assert.Equal(0, Convert.ToInt32(Executar("SELECT COUNT(*) FROM Historico")))
+
+            'Entrada selecionada, depois Saída: o novo histórico é incluído, a entrada fica
+            f.btnNovoHistorico.PerformClick()
+            f.txtHistorico.Text = "Oferta"
+            f.btnSalvarHistorico.PerformClick()
+            f.dgvHE.CurrentCell = f.dgvHE.Rows(0).Cells(2)
+            f.dgvHE.Rows(0).Selected = True
+            f.rbSaida.PerformClick()
+            f.txtHistorico.Text = "Gas"
+            f.btnSalvarHistorico.PerformClick()
+            Assert.Equal("T", Executar("SELECT ESHistorico FROM Historico WHERE NomeHistorico = 'Oferta'"))
+            Assert.Equal("F", Executar("SELECT ESHistorico FROM Historico WHERE NomeHistorico = 'Gas'"))
         End Using
     End Sub
 

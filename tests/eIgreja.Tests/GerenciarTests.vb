@@ -31,6 +31,14 @@ Public Class GerenciarTests
             Assert.Equal(ids(1), t.Rows(1)("IDHISTORICO"))
             Assert.Equal(Now.Date, t.Rows(1)("DIASALDOATUAL"))
             Assert.Equal(2, f.dgvUmDizimista.Rows.Count)
+
+            'Sem o livro do ano atual a nova entrada é recusada
+            arrLivroVersao = New ArrayList From {"SALDO" & (ano - 1)}
+            f.rbEntrada.PerformClick()
+            f.txtValorE.Text = "5,00"
+            f.btnSalvarE.PerformClick()
+            Assert.Contains(Mensagens, Function(m) m.StartsWith("Operação NÃO realizada!"))
+            Assert.Equal(2, Movimentos().Rows.Count)
         End Using
         Assert.Equal(70D, Executar("SELECT SaldoAtual FROM Saldo" & ano & " WHERE DiaSaldoAtual = CURRENT_DATE"))
     End Sub

@@ -58,6 +58,10 @@ Public Class RelatorioTests
         Assert.Equal("10,00", Par(rel, "parSaldoAnterior"))
         Assert.Equal("119,50", Par(rel, "parSaldoAtual"))
         Assert.Equal(150D, Dados(rel).Rows(4)("ENTRADA"))
+        'Sem a linha do saldo anterior, janeiro parte de zero
+        Executar("DELETE FROM SaldoAnterior" & ano)
+        rel = Rodar(Function(r) r.tstMensal, 1)
+        Assert.Equal("0,00", Par(rel, "parSaldoAnterior"))
     End Sub
 
     <Fact>
@@ -182,6 +186,13 @@ Public Class RelatorioTests
             Assert.EndsWith("rptRecibo.rdlc", rel.ReportPath)
             Assert.StartsWith("     Recebi de Maria a", Par(rel, "parSacado"))
             Assert.Equal("Dizimo", Dados(rel).Rows(0)("HistoricoES"))
+            'Saída: a Igreja paga, Maria assina
+            f.dgvUmDizimista.CurrentCell = f.dgvUmDizimista.Rows(1).Cells("ValorES")
+            rel = RelatorioMostrado(Sub() f.btnReciboS.PerformClick())
+            Assert.Equal("Energia", Dados(rel).Rows(0)("HistoricoES"))
+            Assert.StartsWith("     Recebi de " & Trim(strNomeEmpresa) & " a", Par(rel, "parSacado"))
+            'Recibo manual do mesmo recibo
+            Assert.EndsWith("rptReciboManual.rdlc", Rodar(Function(r) r.tstReciboManual, 1).ReportPath)
         End Using
     End Sub
 
