@@ -181,7 +181,7 @@ Partial Public Class frmGerenciarFull
         myComando.Parameters.Add("@IdES", FbDbType.Integer).Value = idES_rowSel_dgvUmDiz
 
         Try
-            ' Finally closes the shared connection even when the Catch exits. On a failure,
+            ' Finally closes the shared connection and disposes the command even when the Catch exits. On a failure,
             ' nothing below runs and the panels keep the typed values for a retry.
             myConexaoF.Open()
             Dim int As Integer = 0
@@ -191,6 +191,7 @@ Partial Public Class frmGerenciarFull
             Exit Sub
         Finally
             myConexaoF.Close()
+            myComando.Dispose()
 
         End Try
 
