@@ -800,12 +800,11 @@ Module ModuloIgreja
     Function RetiraFormatacao(ByVal Valor As String) As String
 
         Dim strTemp As String = ""
-        Dim Temporario As String = Valor
         Dim ind As Integer
 
-        For ind = 0 To Temporario.Length - 1
+        For ind = 0 To Valor.Length - 1
 
-            Dim c As Char = Convert.ToChar(Temporario.Substring(ind, 1))
+            Dim c As Char = Convert.ToChar(Valor.Substring(ind, 1))
 
             Try
                 Dim teste As Integer = Int32.Parse(c)
@@ -822,8 +821,6 @@ Module ModuloIgreja
         ' Se a tecla pressionada for ENTER então simula o tab --------------
 
         If intTecla = 13 Then
-            Dim intProx As Object
-            intProx = 0
             System.Windows.Forms.SendKeys.Send("{TAB}")
         Else
         End If
@@ -1765,10 +1762,10 @@ Module ModuloIgreja
             dtConfig.Rows.Add(row)
             dSetConfig.Tables(0).Rows(0).Item(0) = strEnderecoServer
             dSetConfig.Tables(0).Rows(0).Item(1) = "Normal"
-            dSetConfig.Tables(0).Rows(0).Item(2) = 0
-            dSetConfig.Tables(0).Rows(0).Item(3) = 0
-            dSetConfig.Tables(0).Rows(0).Item(4) = 1020
-            dSetConfig.Tables(0).Rows(0).Item(5) = 730
+            dSetConfig.Tables(0).Rows(0).Item(2) = xOrigemOriginal
+            dSetConfig.Tables(0).Rows(0).Item(3) = yOrigemOriginal
+            dSetConfig.Tables(0).Rows(0).Item(4) = wSizeOriginal
+            dSetConfig.Tables(0).Rows(0).Item(5) = hSizeOriginal
             dSetConfig.Tables(0).Rows(0).Item(6) = "Fiscal"
             dSetConfig.Tables(0).Rows(0).Item(7) = 6
             dSetConfig.Tables(0).Rows(0).Item(8) = 80

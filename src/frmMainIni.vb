@@ -77,9 +77,9 @@ Public Class frmMainIni
                     Exit For
                 End If
             Next
-            ' 9 is SW.Restore, which brings back the other copy's window even when it is
+            ' SW.Restore brings back the other copy's window even when it is
             ' minimized. This copy then closes before any licence or database work.
-            ShowWindow(Process.GetProcessById(newProcess).MainWindowHandle, 9)
+            ShowWindow(Process.GetProcessById(newProcess).MainWindowHandle, SW.Restore)
             Me.Close()
             Exit Sub
         End If
