@@ -342,8 +342,6 @@ proxP:
 
 ultimoRegistro:
 
-        Dim valTotalES, valTotalN, valTotalP As Decimal
-
         Dim localSumEntrada As Object = dSetRelatorio.Tables(0).Compute("Sum(Entrada)", "")
         Dim localSumSaida As Object = dSetRelatorio.Tables(0).Compute("Sum(Saida)", "")
         If localSumEntrada Is DBNull.Value AndAlso localSumSaida Is DBNull.Value Then

@@ -774,7 +774,6 @@ Public Class frmRelatorio
         Dim sqlEntradaSaidaMensal As String = "SELECT SUM(entrada) AS sEntrada, SUM(saida) AS sSaida FROM livro WHERE DatePart('yyyy',[dia])=parAno And DatePart('M',[dia])=parMes"
         Dim tot As Integer = arrAno.Length
         Dim cont As Integer = 0
-        Dim anoMesNum As Integer
         For i As Integer = 0 To arrAno.Length - 1
             Dim anoValido As Integer = Convert.ToInt32(arrAno.GetValue(i))
             ''Preencher String sqlMensal para cada mês do ano
@@ -829,14 +828,11 @@ Public Class frmRelatorio
                         If DBNull.Value.Equals(dSetSaldoMensal.Tables(0).Rows(0).Item(3)) Then : dEntradaMensal = 0
                         ElseIf dSetSaldoMensal.Tables(0).Rows(0).Item(3) Is Nothing Then : dEntradaMensal = 0
                         Else
-                            Dim sqlteste_a As Decimal = CDec(dSetSaldoMensal.Tables(0).Rows(0).Item(3))
                             dEntradaMensal = CDec(dSetSaldoMensal.Tables(0).Rows(0).Item(3))
                         End If
                         If DBNull.Value.Equals(dSetSaldoMensal.Tables(0).Rows(0).Item(4)) Then : dSaldoAnteriorMensal = 0
                         ElseIf dSetSaldoMensal.Tables(0).Rows(0).Item(4) Is Nothing Then : dSaldoAnteriorMensal = 0
                         Else
-                            Dim sqlteste_ As Decimal = CDec(dSetSaldoMensal.Tables(0).Rows(0).Item(4))
-
                             dSaldoAnteriorMensal = CDec(dSetSaldoMensal.Tables(0).Rows(0).Item(4))
                         End If
 
