@@ -148,15 +148,15 @@ Public Class RelatorioTests
         Assert.Equal(0, dSetRelatorio.Tables.Count)
         Assert.Equal(0, rel.DataSources.Count)
     End Sub
-    ''' <summary>Captures the viewer's report of the frmRelatorio that a job shows modally, then closes it.</summary>
-    Private Function RelatorioMostrado(ByVal job As Action) As LocalReport
+    ''' <summary>Captures the viewer's report of the frmRelatorio that an action shows modally, then closes it.</summary>
+    Private Function RelatorioMostrado(ByVal acao As Action) As LocalReport
         Dim rel As LocalReport = Nothing
         AcaoForm = Sub(frm)
                        Dim r = TryCast(frm, frmRelatorio)
                        If r IsNot Nothing Then rel = r.rpvLivro.LocalReport
                        frm.Close()
                    End Sub
-        job()
+        acao()
         Return rel
     End Function
 
