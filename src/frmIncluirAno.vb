@@ -572,11 +572,11 @@ RollBack:
         ' The Open call is outside the Try, so a connection failure propagates to the caller
         ' instead of returning False.
         myConexaoF.Open()
-        Dim fbTranAnoAnteior As FirebirdSql.Data.FirebirdClient.FbTransaction
-        fbTranAnoAnteior = myConexaoF.BeginTransaction
-        fbCriarTable.Transaction = fbTranAnoAnteior
-        fbCriarGenerator.Transaction = fbTranAnoAnteior
-        fbCriarTrigger.Transaction = fbTranAnoAnteior
+        Dim fbTranAnoAnterior As FirebirdSql.Data.FirebirdClient.FbTransaction
+        fbTranAnoAnterior = myConexaoF.BeginTransaction
+        fbCriarTable.Transaction = fbTranAnoAnterior
+        fbCriarGenerator.Transaction = fbTranAnoAnterior
+        fbCriarTrigger.Transaction = fbTranAnoAnterior
         Try
             fbCriarTable.ExecuteNonQuery()
             If Not existeGen Then
@@ -585,11 +585,11 @@ RollBack:
             If Not existeTrig Then
                 fbCriarTrigger.ExecuteNonQuery()
             End If
-            fbTranAnoAnteior.Commit()
+            fbTranAnoAnterior.Commit()
         Catch ex As Exception
             ' Undoes whatever part of the table, generator and trigger creation had run before the
             ' failure.
-            fbTranAnoAnteior.Rollback()
+            fbTranAnoAnterior.Rollback()
             CriarTableSaldoAnteriorFB = False
             Exit Function
         Finally

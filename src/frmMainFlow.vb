@@ -64,7 +64,7 @@ Public Class frmMainFlow
 
     ''' <summary>Recalculates the balances and shows the days of the active year.</summary>
     Private Sub CarregarLivro()
-        Dim diaAnterior As Integer = idSaldoSel
+        Dim idSaldoSelecionadoAntes As Integer = idSaldoSel
         RecalcularTodosSaldos()
         If dSetSaldo.Tables.Count <= 0 Then Exit Sub
 
@@ -95,7 +95,7 @@ Public Class frmMainFlow
         Dim indice As Integer = 0
         For i As Integer = 0 To tabela.Rows.Count - 1
             Dim dia As Date = Convert.ToDateTime(tabela.Rows(i)("Dia"))
-            If Convert.ToInt32(tabela.Rows(i)("IdSaldo")) = diaAnterior OrElse (diaAnterior <= 0 AndAlso dia = Now.Date) Then
+            If Convert.ToInt32(tabela.Rows(i)("IdSaldo")) = idSaldoSelecionadoAntes OrElse (idSaldoSelecionadoAntes <= 0 AndAlso dia = Now.Date) Then
                 indice = i
                 Exit For
             End If
